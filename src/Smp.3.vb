@@ -3,6 +3,11 @@ Option Explicit On
 Partial Friend Class Smp
     Inherits System.Windows.Forms.Form
 
+    ' The stop code that ReadyWait hands back for a normal end.
+    Private Enum statusnum
+        MC07_STP_NORMAL = 0
+    End Enum
+
     ''' <summary>
     ''' Homes with MC07_Org, then runs four scan moves, one index move and a reset. After each move
     ''' it waits for the drive to stop. Buttons stay disabled for the whole sequence, and every exit
