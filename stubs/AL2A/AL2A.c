@@ -22,7 +22,9 @@ enum {
     ERR_ALREADY_OPEN,
     ERR_BUSY,
     ERR_ERROR_SET,
-    ERR_UNKNOWN_COMMAND
+    ERR_UNKNOWN_COMMAND,
+    ERR_NO_PORT,
+    ERR_NOT_OUTPUT
 };
 
 #define SLAVES 16
@@ -162,6 +164,39 @@ static Axis *axis_of(int32_t h, MC07_S_RESULT *r)
             if (axes[s][a].handle == h) {
                 update(&axes[s][a]);
                 return &axes[s][a];
+            }
+    fail(r, ERR_BAD_HANDLE, h);
+    return NULL;
+}
+
+static Unit *unit_of(int32_t h, MC07_S_RESULT *r)
+{
+    int s;
+    memset(r, 0, sizeof *r);
+    if (!board) {
+        fail(r, ERR_NOT_SET_UP, h);
+        return NULL;
+    }
+    for (s = 0; h && s < SLAVES; s++)
+        if (units[s].handle == h)
+            return &units[s];
+    fail(r, ERR_BAD_HANDLE, h);
+    return NULL;
+}
+
+static Port *port_of(int32_t h, int *number, MC07_S_RESULT *r)
+{
+    int s, p;
+    memset(r, 0, sizeof *r);
+    if (!board) {
+        fail(r, ERR_NOT_SET_UP, h);
+        return NULL;
+    }
+    for (s = 0; h && s < SLAVES; s++)
+        for (p = 0; p < PORTS; p++)
+            if (ports[s][p].handle == h) {
+                *number = p;
+                return &ports[s][p];
             }
     fail(r, ERR_BAD_HANDLE, h);
     return NULL;
@@ -350,5 +385,139 @@ int MC07_SetOrgMarginPulse(int32_t hDev, int32_t MarginPulse, MC07_S_RESULT *r)
     if (!ax)
         return 0;
     ax->org_margin = MarginPulse;
+    return 1;
+}
+
+int MC07_UOpen(int16_t UnitNo, int32_t *phUnit, MC07_S_RESULT *r)
+{
+    int slave;
+    memset(r, 0, sizeof *r);
+    if (!(slave = slave_of(UnitNo, r)))
+        return 0;
+    if (units[slave].handle)
+        return fail(r, ERR_ALREADY_OPEN, UnitNo);
+    *phUnit = units[slave].handle = ++last_handle;
+    return 1;
+}
+
+int MC07_UClose(int32_t hUnit, MC07_S_RESULT *r)
+{
+    Unit *unit = unit_of(hUnit, r);
+    if (!unit)
+        return 0;
+    unit->handle = 0;
+    return 1;
+}
+
+int MC07_UWExUnitCommMode(int32_t hUnit, int16_t CommRate, int16_t RetryCount, int16_t IoBit, MC07_S_RESULT *r)
+{
+    Unit *unit = unit_of(hUnit, r);
+    if (!unit)
+        return 0;
+    unit->rate = CommRate;
+    unit->retry = RetryCount;
+    unit->io_bit = IoBit;
+    return 1;
+}
+
+/* 0 starts the link to the extension unit: polling (&H1), and connected (&H2) when one is
+   attached (AL2A_EXT_UNIT not "0"), else the disconnect latch (&H4); 1 stops it; 2 clears the
+   latch. */
+int MC07_UWExUnitCommControl(int32_t hUnit, int16_t ControlSel, MC07_S_RESULT *r)
+{
+    const char *attached = getenv("AL2A_EXT_UNIT");
+    Unit *unit = unit_of(hUnit, r);
+    if (!unit)
+        return 0;
+    if (ControlSel == 0)
+        unit->status = attached && strcmp(attached, "0") == 0 ? 0x5 : 0x3;
+    else if (ControlSel == 1)
+        unit->status = 0;
+    else if (ControlSel == 2)
+        unit->status &= ~0x4;
+    else
+        return fail(r, ERR_UNKNOWN_COMMAND, ControlSel);
+    return 1;
+}
+
+int MC07_URExUnitCommStatus(int32_t hUnit, int16_t *pStatus, MC07_S_RESULT *r)
+{
+    Unit *unit = unit_of(hUnit, r);
+    if (!unit)
+        return 0;
+    *pStatus = unit->status;
+    return 1;
+}
+
+int MC07_BPortOpen(int16_t UnitNo, int16_t IoPort, int32_t *phPort, MC07_S_RESULT *r)
+{
+    int slave;
+    memset(r, 0, sizeof *r);
+    if (!(slave = slave_of(UnitNo, r)))
+        return 0;
+    if (IoPort < 0 || IoPort >= PORTS)
+        return fail(r, ERR_NO_PORT, IoPort);
+    if (ports[slave][IoPort].handle)
+        return fail(r, ERR_ALREADY_OPEN, IoPort);
+    ports[slave][IoPort].unit_no = UnitNo;
+    *phPort = ports[slave][IoPort].handle = ++last_handle;
+    return 1;
+}
+
+int MC07_BPortClose(int32_t hPort, MC07_S_RESULT *r)
+{
+    int number;
+    Port *port = port_of(hPort, &number, r);
+    if (!port)
+        return 0;
+    port->handle = 0;
+    return 1;
+}
+
+/* An output port gives its latch; an input port the value of AL2A_IN_<unit in hex>_<port>. */
+int MC07_BPortIn(int32_t hPort, int16_t *pData, MC07_S_RESULT *r)
+{
+    char name[32];
+    const char *value;
+    int number;
+    Port *port = port_of(hPort, &number, r);
+    if (!port)
+        return 0;
+    if (OUTPUT_PORTS >> number & 1) {
+        *pData = port->latch;
+        return 1;
+    }
+    snprintf(name, sizeof name, "AL2A_IN_%X_%d", (uint16_t)port->unit_no, number);
+    value = getenv(name);
+    *pData = value ? (int16_t)strtol(value, NULL, 0) : 0;
+    return 1;
+}
+
+static Port *output_of(int32_t h, MC07_S_RESULT *r)
+{
+    int number;
+    Port *port = port_of(h, &number, r);
+    if (port && !(OUTPUT_PORTS >> number & 1)) {
+        fail(r, ERR_NOT_OUTPUT, number);
+        return NULL;
+    }
+    return port;
+}
+
+int MC07_BPortOrOut(int32_t hPort, int16_t *pData, MC07_S_RESULT *r)
+{
+    Port *port = output_of(hPort, r);
+    if (!port)
+        return 0;
+    port->latch |= *pData;
+    return 1;
+}
+
+int MC07_BPortAndOut(int32_t hPort, int16_t *pData, MC07_S_RESULT *r)
+{
+    Port *port = output_of(hPort, r);
+    if (!port)
+        return 0;
+    port->latch &= *pData;
     return 1;
 }
