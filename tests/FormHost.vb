@@ -23,7 +23,7 @@ Friend Module FormHost
         Return t
     End Function
 
-    ''' <summary>Runs body on the forms' thread and hands back what it threw.</summary>
+    ''' <summary>Runs body on the forms' thread and hands back what it threw; a hung drive times out.</summary>
     Public Sub OnUi(body As Action)
         Dim failure As Exception = Nothing
         Using done As New ManualResetEventSlim()
@@ -36,7 +36,7 @@ Friend Module FormHost
                              done.Set()
                          End Try
                      End Sub)
-            done.Wait()
+            If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The form's thread did not finish.")
         End Using
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
