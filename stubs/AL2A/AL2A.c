@@ -74,6 +74,14 @@ static int fail(MC07_S_RESULT *r, int code, int value)
     return 0;
 }
 
+/* Clears the result; fails with ERR_NOT_SET_UP, value at fault value, until MC07_Environment
+   has succeeded. */
+static int set_up(int value, MC07_S_RESULT *r)
+{
+    memset(r, 0, sizeof *r);
+    return board ? 1 : fail(r, ERR_NOT_SET_UP, value);
+}
+
 static double now(void)
 {
     struct timespec t;
@@ -104,8 +112,8 @@ static int slave_present(int n)
 static int slave_of(int16_t unit_no, MC07_S_RESULT *r)
 {
     int slave = (unit_no >> 4) & 0xF;
-    if (!board)
-        return fail(r, ERR_NOT_SET_UP, unit_no);
+    if (!set_up(unit_no, r))
+        return 0;
     if ((unit_no & ~0x0FF0) != board)
         return fail(r, ERR_NO_BOARD, unit_no);
     if (!slave_present(slave))
@@ -117,9 +125,10 @@ static int slave_of(int16_t unit_no, MC07_S_RESULT *r)
 static int64_t where(const Axis *ax)
 {
     int64_t span = ax->to > ax->from ? ax->to - ax->from : ax->from - ax->to;
-    double gone = (now() - ax->started) * ax->speed;
+    double gone;
     if (!ax->busy)
         return ax->machine;
+    gone = (now() - ax->started) * ax->speed;
     if (gone >= (double)span)
         return ax->to;
     return ax->to > ax->from ? ax->from + (int64_t)gone : ax->from - (int64_t)gone;
@@ -154,11 +163,8 @@ static void update(Axis *ax)
 static Axis *axis_of(int32_t h, MC07_S_RESULT *r)
 {
     int s, a;
-    memset(r, 0, sizeof *r);
-    if (!board) {
-        fail(r, ERR_NOT_SET_UP, h);
+    if (!set_up(h, r))
         return NULL;
-    }
     for (s = 0; h && s < SLAVES; s++)
         for (a = 0; a < AXES; a++)
             if (axes[s][a].handle == h) {
@@ -172,11 +178,8 @@ static Axis *axis_of(int32_t h, MC07_S_RESULT *r)
 static Unit *unit_of(int32_t h, MC07_S_RESULT *r)
 {
     int s;
-    memset(r, 0, sizeof *r);
-    if (!board) {
-        fail(r, ERR_NOT_SET_UP, h);
+    if (!set_up(h, r))
         return NULL;
-    }
     for (s = 0; h && s < SLAVES; s++)
         if (units[s].handle == h)
             return &units[s];
@@ -184,20 +187,21 @@ static Unit *unit_of(int32_t h, MC07_S_RESULT *r)
     return NULL;
 }
 
-static Port *port_of(int32_t h, int *number, MC07_S_RESULT *r)
+/* The port number: the port's place in its slave's row. */
+static int number_of(const Port *port)
+{
+    return (int)((port - &ports[0][0]) % PORTS);
+}
+
+static Port *port_of(int32_t h, MC07_S_RESULT *r)
 {
     int s, p;
-    memset(r, 0, sizeof *r);
-    if (!board) {
-        fail(r, ERR_NOT_SET_UP, h);
+    if (!set_up(h, r))
         return NULL;
-    }
     for (s = 0; h && s < SLAVES; s++)
         for (p = 0; p < PORTS; p++)
-            if (ports[s][p].handle == h) {
-                *number = p;
+            if (ports[s][p].handle == h)
                 return &ports[s][p];
-            }
     fail(r, ERR_BAD_HANDLE, h);
     return NULL;
 }
@@ -242,9 +246,8 @@ int MC07_Environment(int16_t BoardNo, int16_t CommRate, int16_t RetryCount, MC07
 int MC07_ReadSlaveInfo(int16_t BoardNo, MC07_S_SLAVE_INFO *info, MC07_S_RESULT *r)
 {
     int n;
-    memset(r, 0, sizeof *r);
-    if (!board)
-        return fail(r, ERR_NOT_SET_UP, BoardNo);
+    if (!set_up(BoardNo, r))
+        return 0;
     if (BoardNo != board)
         return fail(r, ERR_NO_BOARD, BoardNo);
     memset(info, 0, sizeof *info);
@@ -256,7 +259,6 @@ int MC07_ReadSlaveInfo(int16_t BoardNo, MC07_S_SLAVE_INFO *info, MC07_S_RESULT *
 int MC07_BOpen(int16_t UnitNo, int16_t Axis_, int32_t *phDev, MC07_S_RESULT *r)
 {
     int slave;
-    memset(r, 0, sizeof *r);
     if (!(slave = slave_of(UnitNo, r)))
         return 0;
     if (Axis_ < 0 || Axis_ >= AXES)
@@ -391,7 +393,6 @@ int MC07_SetOrgMarginPulse(int32_t hDev, int32_t MarginPulse, MC07_S_RESULT *r)
 int MC07_UOpen(int16_t UnitNo, int32_t *phUnit, MC07_S_RESULT *r)
 {
     int slave;
-    memset(r, 0, sizeof *r);
     if (!(slave = slave_of(UnitNo, r)))
         return 0;
     if (units[slave].handle)
@@ -452,7 +453,6 @@ int MC07_URExUnitCommStatus(int32_t hUnit, int16_t *pStatus, MC07_S_RESULT *r)
 int MC07_BPortOpen(int16_t UnitNo, int16_t IoPort, int32_t *phPort, MC07_S_RESULT *r)
 {
     int slave;
-    memset(r, 0, sizeof *r);
     if (!(slave = slave_of(UnitNo, r)))
         return 0;
     if (IoPort < 0 || IoPort >= PORTS)
@@ -466,8 +466,7 @@ int MC07_BPortOpen(int16_t UnitNo, int16_t IoPort, int32_t *phPort, MC07_S_RESUL
 
 int MC07_BPortClose(int32_t hPort, MC07_S_RESULT *r)
 {
-    int number;
-    Port *port = port_of(hPort, &number, r);
+    Port *port = port_of(hPort, r);
     if (!port)
         return 0;
     port->handle = 0;
@@ -479,15 +478,14 @@ int MC07_BPortIn(int32_t hPort, int16_t *pData, MC07_S_RESULT *r)
 {
     char name[32];
     const char *value;
-    int number;
-    Port *port = port_of(hPort, &number, r);
+    Port *port = port_of(hPort, r);
     if (!port)
         return 0;
-    if (OUTPUT_PORTS >> number & 1) {
+    if (OUTPUT_PORTS >> number_of(port) & 1) {
         *pData = port->latch;
         return 1;
     }
-    snprintf(name, sizeof name, "AL2A_IN_%X_%d", (uint16_t)port->unit_no, number);
+    snprintf(name, sizeof name, "AL2A_IN_%X_%d", (uint16_t)port->unit_no, number_of(port));
     value = getenv(name);
     *pData = value ? (int16_t)strtol(value, NULL, 0) : 0;
     return 1;
@@ -495,10 +493,9 @@ int MC07_BPortIn(int32_t hPort, int16_t *pData, MC07_S_RESULT *r)
 
 static Port *output_of(int32_t h, MC07_S_RESULT *r)
 {
-    int number;
-    Port *port = port_of(h, &number, r);
-    if (port && !(OUTPUT_PORTS >> number & 1)) {
-        fail(r, ERR_NOT_OUTPUT, number);
+    Port *port = port_of(h, r);
+    if (port && !(OUTPUT_PORTS >> number_of(port) & 1)) {
+        fail(r, ERR_NOT_OUTPUT, number_of(port));
         return NULL;
     }
     return port;
