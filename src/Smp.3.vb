@@ -382,10 +382,11 @@ Partial Friend Class Smp
         End If
 
         'Check the Comm. cond. (Polling)
+        Dim Deadline As Date = Now.AddSeconds(3)
         Do
             ' The loop keeps spinning only while the unit is polling (bit &H1 set) with no
-            ' disconnect latch (bit &H4 clear) but is not yet connected (bit &H2 clear). Any other
-            ' status leaves the Sub.
+            ' disconnect latch (bit &H4 clear) but is not yet connected (bit &H2 clear), for at
+            ' most three seconds. Any other status leaves the Sub.
             If (AL2A.MC07_URExUnitCommStatus(hUnit, pStatus, result) = False) Then
                 Label_Message_ExtIO.Text = "It failed in MC07_URExUnitCommStatus() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
                 Ret = AL2A.MC07_UClose(hUnit, result)
@@ -414,6 +415,12 @@ Partial Friend Class Smp
                     Exit Sub
                 End If
 
+            End If
+
+            If ((pStatus And &H2) = &H0) And (Now > Deadline) Then
+                Label_Message_ExtIO.Text = "EXTEND UNIT STATUS is not Connected." & System.Environment.NewLine & " Please Check EXTEND UNIT connection"
+                Ret = AL2A.MC07_UClose(hUnit, result)
+                Exit Sub
             End If
 
         Loop Until ((pStatus And &H2) <> &H0)

@@ -82,11 +82,15 @@ Public Class IoTests
     End Sub
 
     <Fact>
-    Public Sub ExtendOpenWithoutTheUnitShowsTheLatchAndCloses()
+    Public Sub ExtendOpenWithoutAConnectedUnitShowsWhyAndCloses()
         WithForm(Sub(form)
                      WithVariable("AL2A_EXT_UNIT", "0", Sub() form.Button_OpenExtIO.PerformClick())
                      Assert.StartsWith("EXTEND UNIT STATUS is DISCONNECT LATCH.", form.Label_Message_ExtIO.Text)
                      Assert.True(form.Button_OpenExtIO.Enabled)
+                     Assert.False(form.Button_CloseExtIO.Enabled)
+
+                     WithVariable("AL2A_EXT_UNIT", "silent", Sub() form.Button_OpenExtIO.PerformClick())
+                     Assert.StartsWith("EXTEND UNIT STATUS is not Connected.", form.Label_Message_ExtIO.Text)
                      Assert.False(form.Button_CloseExtIO.Enabled)
 
                      OpenExtIO(form)

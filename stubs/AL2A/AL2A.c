@@ -422,8 +422,8 @@ int MC07_UWExUnitCommMode(int32_t hUnit, int16_t CommRate, int16_t RetryCount, i
 }
 
 /* 0 starts the link to the extension unit: polling (&H1), and connected (&H2) when one is
-   attached (AL2A_EXT_UNIT not "0"), else the disconnect latch (&H4); 1 stops it; 2 clears the
-   latch. */
+   attached (AL2A_EXT_UNIT not "0" or "silent"), the disconnect latch (&H4) when none is ("0"),
+   and neither when it never answers ("silent"); 1 stops it; 2 clears the latch. */
 int MC07_UWExUnitCommControl(int32_t hUnit, int16_t ControlSel, MC07_S_RESULT *r)
 {
     const char *attached = getenv("AL2A_EXT_UNIT");
@@ -431,7 +431,7 @@ int MC07_UWExUnitCommControl(int32_t hUnit, int16_t ControlSel, MC07_S_RESULT *r
     if (!unit)
         return 0;
     if (ControlSel == 0)
-        unit->status = attached && strcmp(attached, "0") == 0 ? 0x5 : 0x3;
+        unit->status = !attached ? 0x3 : strcmp(attached, "0") == 0 ? 0x5 : strcmp(attached, "silent") == 0 ? 0x1 : 0x3;
     else if (ControlSel == 1)
         unit->status = 0;
     else if (ControlSel == 2)
