@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-
 Partial Friend Class Smp
 	Inherits System.Windows.Forms.Form
 

@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices.Marshal
-
 Partial Friend Class Smp
     Inherits System.Windows.Forms.Form
 
