@@ -238,9 +238,8 @@ Module AL2A
         <MarshalAs(UnmanagedType.ByValArray, SizeConst:=60)> Dim GExuType() As Short
 
         Public Sub Initialize()
-            ' MC07_SEL_X_Y_Z_A is &HF, so the upper bound is 14 and the array gets the 15 elements
-            ' SizeConst demands. Changing that mask value would silently break this size.
-            ReDim SlaveType(MC07_SEL_X_Y_Z_A - 1)
+            ' Upper bound 14 gives 15 elements, matching SizeConst:=15.
+            ReDim SlaveType(14)
             ' Upper bound 59 gives 60 elements, matching SizeConst:=60.
             ReDim GExuType(59)
         End Sub

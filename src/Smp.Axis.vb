@@ -224,7 +224,7 @@ Partial Friend Class Smp
 		Label_Message.Text = ""
 
 		'Initialize DALVORIX-VB(S).
-		If MC07_Environment(&H4000S, 3, 3, MC07_S_RESULT) = False Then
+		If MC07_Environment(MC07_AL2PCI_BOARD_0, MC07_COMM_RATE_20, 3, MC07_S_RESULT) = False Then
 			'If a function ended abnormally, display an error message.
 			Label_Message.Text = "It failed in MC07_Environment() : MC07_Result(1)=" & Str(MC07_S_RESULT.MC07_Result(1)) & Environment.NewLine & ": MC07_Result(2)=" & Str(MC07_S_RESULT.MC07_Result(2))
 			Exit Sub
@@ -279,7 +279,7 @@ Partial Friend Class Smp
 		Label_Message.Text = ""
 
 		'Read the unit information.
-		If MC07_ReadSlaveInfo(&H4000S, MC07_S_SLAVE_INFO, MC07_S_RESULT) = False Then
+		If MC07_ReadSlaveInfo(MC07_AL2PCI_BOARD_0, MC07_S_SLAVE_INFO, MC07_S_RESULT) = False Then
 			'If a function ended abnormally, display an error message.
 			Label_Message.Text = "It failed in MC07_ReadUnitInfo() : MC07_Result(1)=" & Str(MC07_S_RESULT.MC07_Result(1)) & Environment.NewLine & ": MC07_Result(2)=" & Str(MC07_S_RESULT.MC07_Result(2))
 			Button_Env.Enabled = True
@@ -294,7 +294,7 @@ Partial Friend Class Smp
 		End If
 
 		'Open the device.
-		If MC07_BOpen(&H4010S, 0S, hDev, MC07_S_RESULT) = False Then
+		If MC07_BOpen(&H4010S, MC07_X, hDev, MC07_S_RESULT) = False Then
 			'If a function ended abnormally, display an error message.
 			Label_Message.Text = "It failed in MC07_BOpen() : MC07_Result(1)=" & Str(MC07_S_RESULT.MC07_Result(1)) & Environment.NewLine & ": MC07_Result(2)=" & Str(MC07_S_RESULT.MC07_Result(2))
 			Button_Env.Enabled = True
@@ -522,7 +522,7 @@ Partial Friend Class Smp
 		End If
 
 		'Execute the returning operation to the original point.
-		If MC07_Org(hDev, 3, MC07_S_RESULT) = False Then
+		If MC07_Org(hDev, MC07_ORG3, MC07_S_RESULT) = False Then
 			'If a function ended abnormally, display an error message.
 			Label_Message.Text = "It failed in MC07_Org() : MC07_Result(1)=" & Str(MC07_S_RESULT.MC07_Result(1)) & Environment.NewLine & ": MC07_Result(2)=" & Str(MC07_S_RESULT.MC07_Result(2))
 			Exit Sub

@@ -32,7 +32,7 @@ Partial Friend Class Smp
             Exit Sub
         End If
 
-        If (AL2A.MC07_Org(hDev, 3, result) = False) Then
+        If (AL2A.MC07_Org(hDev, AL2A.MC07_ORG3, result) = False) Then
             Label_Message.Text = "It failed in MC07_Org() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             ButtonEnable()
             Exit Sub
@@ -303,7 +303,7 @@ Partial Friend Class Smp
         RetStatus = AL2A.MC07_BClose(hDev, result)
 
         'MC07_UWExUnitCommControl (unit stop)
-        RetStatus = AL2A.MC07_UWExUnitCommControl(hUnit, 1, result)
+        RetStatus = AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_STOP, result)
 
         'UClose
         RetStatus = AL2A.MC07_UClose(hUnit, result)
@@ -364,7 +364,7 @@ Partial Friend Class Smp
         End If
 
         'MC07_UWExUnitCommMode
-        If (AL2A.MC07_UWExUnitCommMode(hUnit, 2, 3, &H0, result) = False) Then
+        If (AL2A.MC07_UWExUnitCommMode(hUnit, AL2A.MC07_EX_UNIT_COMM_RATE_5, 3, AL2A.MC07_EX_UNIT_COMM_16BIT, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommMode() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Ret = AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
@@ -374,7 +374,7 @@ Partial Friend Class Smp
         '-----------------------------------------------------------------------------------------------------
         'User program
         'MC07_UWExUnitCommControl (unit start)
-        If (AL2A.MC07_UWExUnitCommControl(hUnit, 0, result) = False) Then
+        If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_START, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(START)" & System.Environment.NewLine & " : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Ret = AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
@@ -405,7 +405,7 @@ Partial Friend Class Smp
 
                 ' When a latch is found, it is cleared and the unit is closed either way. The user
                 ' must click Open again to retry.
-                If (AL2A.MC07_UWExUnitCommControl(hUnit, 2, result) = False) Then
+                If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_DISC_LATCH_CLR, result) = False) Then
                     Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(LATCH_CLR) " & System.Environment.NewLine & ": MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
                     Ret = AL2A.MC07_UClose(hUnit, result)
                     Button_Env.Enabled = True
@@ -426,7 +426,7 @@ Partial Friend Class Smp
         Loop Until ((pStatus And &H2) <> &H0)
 
         'InPort Open
-        If (AL2A.MC07_BPortOpen(&H4010, 2, hInPort1, result) = False) Then
+        If (AL2A.MC07_BPortOpen(&H4010, AL2A.MC07_EXP0_IN, hInPort1, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Ret = AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
@@ -434,7 +434,7 @@ Partial Friend Class Smp
         End If
 
         'OutPort open
-        If (AL2A.MC07_BPortOpen(&H4010, &H4, hOutPort1, result) = False) Then
+        If (AL2A.MC07_BPortOpen(&H4010, AL2A.MC07_EXP0_OUT, hOutPort1, result) = False) Then
             ' hInPort1 was opened just before this, so it is closed along with the unit.
             Label_Message_ExtIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Ret = AL2A.MC07_UClose(hUnit, result)
@@ -495,7 +495,7 @@ Partial Friend Class Smp
         result.Initialize()
 
         'MC07_UWExUnitCommControl (unit stop)
-        If (AL2A.MC07_UWExUnitCommControl(hUnit, 1, result) = False) Then
+        If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_STOP, result) = False) Then
             ' If the stop fails, nothing is closed and the ExtIO buttons stay as they are, so
             ' Close can be clicked again.
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(STOP) " & System.Environment.NewLine & ": MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
@@ -543,15 +543,12 @@ Partial Friend Class Smp
         Button_ExtOut3.Enabled = False
 
     End Sub
-    ''' <summary>
-    ''' Command 2 clears the latch. Elsewhere in this form, 0 starts the unit and 1 stops it.
-    ''' </summary>
     Private Sub Command_ExtLatchClr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button_ExtLatchClr.Click
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
         result.Initialize()
 
-        If (AL2A.MC07_UWExUnitCommControl(hUnit, 2, result) = False) Then
+        If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_DISC_LATCH_CLR, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(LATCH_CLR)" & System.Environment.NewLine & ": MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
         Else
             Label_Message_ExtIO.Text = "DISCONNECT LATCH CLEAR succeed"

@@ -350,7 +350,7 @@ Partial Friend Class Smp
 		Label_Message_SlaveIO.Text = ""
 		
 		' Read unit information from controller unit slave address No.1
-		If AL2A.MC07_ReadSlaveInfo(&H4000S, st_SlaveInfo, st_Result) = False Then
+		If AL2A.MC07_ReadSlaveInfo(AL2A.MC07_AL2PCI_BOARD_0, st_SlaveInfo, st_Result) = False Then
 			
 			' Error processing
 			Label_Message_SlaveIO.Text = "It failed in MC07_ReadUnitInfo() : MC07_Result(1)=" & Str(st_Result.MC07_Result(1)) & _
@@ -372,7 +372,7 @@ Partial Friend Class Smp
 		End If
 		
 		' Open input port in controller unit slave address No.2
-		If AL2A.MC07_BPortOpen(&H4020S, 8, hInPort2, st_Result) = False Then
+		If AL2A.MC07_BPortOpen(&H4020S, AL2A.MC07_GP0_IN, hInPort2, st_Result) = False Then
 			
 			' Error processing
 			Label_Message_SlaveIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(st_Result.MC07_Result(1)) & _
@@ -384,7 +384,7 @@ Partial Friend Class Smp
 		End If
 		
 		' Open output port in controller unit slave address No.2
-		If AL2A.MC07_BPortOpen(&H4020S, 10, hOutPort2, st_Result) = False Then
+		If AL2A.MC07_BPortOpen(&H4020S, AL2A.MC07_GP0_OUT, hOutPort2, st_Result) = False Then
 			
 			' Error processing
 			Label_Message_SlaveIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(st_Result.MC07_Result(1)) & _
