@@ -294,31 +294,30 @@ Partial Friend Class Smp
     ''' stopped before UClose.
     ''' </summary>
     Private Sub Smp_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
-        Dim RetStatus As Boolean
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
         result.Initialize()
 
         'BClose
-        RetStatus = AL2A.MC07_BClose(hDev, result)
+        AL2A.MC07_BClose(hDev, result)
 
         'MC07_UWExUnitCommControl (unit stop)
-        RetStatus = AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_STOP, result)
+        AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_STOP, result)
 
         'UClose
-        RetStatus = AL2A.MC07_UClose(hUnit, result)
+        AL2A.MC07_UClose(hUnit, result)
 
         'InPort close
-        RetStatus = AL2A.MC07_BPortClose(hInPort1, result)
+        AL2A.MC07_BPortClose(hInPort1, result)
 
         'OutPort close
-        RetStatus = AL2A.MC07_BPortClose(hOutPort1, result)
+        AL2A.MC07_BPortClose(hOutPort1, result)
 
         'InPort close
-        RetStatus = AL2A.MC07_BPortClose(hInPort2, result)
+        AL2A.MC07_BPortClose(hInPort2, result)
 
         'OutPort close
-        RetStatus = AL2A.MC07_BPortClose(hOutPort2, result)
+        AL2A.MC07_BPortClose(hOutPort2, result)
 
     End Sub
     ''' <summary>
@@ -326,8 +325,8 @@ Partial Friend Class Smp
     ''' &amp;H4 (disconnect latch) is clear. Every other path writes its reason to
     ''' Label_Message_ExtIO and leaves the result at its default of False.
     ''' </summary>
-    Private Function CheckExtUnitStatus(ByVal UnitHandle As Long) As Boolean
-        Dim pStatus As Integer
+    Private Function CheckExtUnitStatus(ByVal UnitHandle As Integer) As Boolean
+        Dim pStatus As Short
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
         result.Initialize()
@@ -348,7 +347,6 @@ Partial Friend Class Smp
     End Function
     Private Sub Command_OpenExtIO_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button_OpenExtIO.Click
         Dim pBin As Short
-        Dim Ret As Boolean
         Dim pStatus As Short
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
@@ -366,7 +364,7 @@ Partial Friend Class Smp
         'MC07_UWExUnitCommMode
         If (AL2A.MC07_UWExUnitCommMode(hUnit, AL2A.MC07_EX_UNIT_COMM_RATE_5, 3, AL2A.MC07_EX_UNIT_COMM_16BIT, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommMode() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-            Ret = AL2A.MC07_UClose(hUnit, result)
+            AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
             Exit Sub
         End If
@@ -376,7 +374,7 @@ Partial Friend Class Smp
         'MC07_UWExUnitCommControl (unit start)
         If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_START, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(START)" & System.Environment.NewLine & " : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-            Ret = AL2A.MC07_UClose(hUnit, result)
+            AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
             Exit Sub
         End If
@@ -389,14 +387,14 @@ Partial Friend Class Smp
             ' most three seconds. Any other status leaves the Sub.
             If (AL2A.MC07_URExUnitCommStatus(hUnit, pStatus, result) = False) Then
                 Label_Message_ExtIO.Text = "It failed in MC07_URExUnitCommStatus() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-                Ret = AL2A.MC07_UClose(hUnit, result)
+                AL2A.MC07_UClose(hUnit, result)
                 Button_Env.Enabled = True
                 Exit Sub
             End If
 
             If ((pStatus And &H1) = &H0) Then
                 Label_Message_ExtIO.Text = "EXTEND UNIT STATUS is not Polling." & System.Environment.NewLine & "Please Check EXTEND UNIT connection"
-                Ret = AL2A.MC07_UClose(hUnit, result)
+                AL2A.MC07_UClose(hUnit, result)
                 Exit Sub
             End If
 
@@ -407,11 +405,11 @@ Partial Friend Class Smp
                 ' must click Open again to retry.
                 If (AL2A.MC07_UWExUnitCommControl(hUnit, AL2A.MC07_EX_UNIT_COMM_DISC_LATCH_CLR, result) = False) Then
                     Label_Message_ExtIO.Text = "It failed in MC07_UWExUnitCommControl(LATCH_CLR) " & System.Environment.NewLine & ": MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-                    Ret = AL2A.MC07_UClose(hUnit, result)
+                    AL2A.MC07_UClose(hUnit, result)
                     Button_Env.Enabled = True
                     Exit Sub
                 Else
-                    Ret = AL2A.MC07_UClose(hUnit, result)
+                    AL2A.MC07_UClose(hUnit, result)
                     Exit Sub
                 End If
 
@@ -419,7 +417,7 @@ Partial Friend Class Smp
 
             If ((pStatus And &H2) = &H0) And (Now > Deadline) Then
                 Label_Message_ExtIO.Text = "EXTEND UNIT STATUS is not Connected." & System.Environment.NewLine & " Please Check EXTEND UNIT connection"
-                Ret = AL2A.MC07_UClose(hUnit, result)
+                AL2A.MC07_UClose(hUnit, result)
                 Exit Sub
             End If
 
@@ -428,7 +426,7 @@ Partial Friend Class Smp
         'InPort Open
         If (AL2A.MC07_BPortOpen(&H4010, AL2A.MC07_EXP0_IN, hInPort1, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-            Ret = AL2A.MC07_UClose(hUnit, result)
+            AL2A.MC07_UClose(hUnit, result)
             Button_Env.Enabled = True
             Exit Sub
         End If
@@ -437,8 +435,8 @@ Partial Friend Class Smp
         If (AL2A.MC07_BPortOpen(&H4010, AL2A.MC07_EXP0_OUT, hOutPort1, result) = False) Then
             ' hInPort1 was opened just before this, so it is closed along with the unit.
             Label_Message_ExtIO.Text = "It failed in MC07_BPortOpen() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-            Ret = AL2A.MC07_UClose(hUnit, result)
-            Ret = AL2A.MC07_BPortClose(hInPort1, result)
+            AL2A.MC07_UClose(hUnit, result)
+            AL2A.MC07_BPortClose(hInPort1, result)
             Button_Env.Enabled = True
             Exit Sub
         End If
@@ -446,9 +444,9 @@ Partial Friend Class Smp
         'InPort read
         If (AL2A.MC07_BPortIn(hOutPort1, pBin, result) = False) Then
             Label_Message_ExtIO.Text = "It failed in MC07_BPortIn() : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
-            Ret = AL2A.MC07_UClose(hUnit, result)
-            Ret = AL2A.MC07_BPortClose(hInPort1, result)
-            Ret = AL2A.MC07_BPortClose(hOutPort1, result)
+            AL2A.MC07_UClose(hUnit, result)
+            AL2A.MC07_BPortClose(hInPort1, result)
+            AL2A.MC07_BPortClose(hOutPort1, result)
 
             Button_Env.Enabled = True
             Exit Sub

@@ -337,7 +337,6 @@ Partial Friend Class Smp
 	Private Sub Button_OpenSlaveIO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_OpenSlaveIO.Click
 		
 		Dim It_Data As Short
-		Dim f_Result As Boolean
 		Dim st_SlaveInfo As AL2A.MC07_S_SLAVE_INFO
 		Dim st_Result As AL2A.MC07_S_RESULT
 		
@@ -392,9 +391,8 @@ Partial Friend Class Smp
 			": MC07_Result(2)=" & Str(st_Result.MC07_Result(2))
 			' After the output port fails to open, only the input port is open, so only it is
 			' closed. The error text was built before this call, so reusing st_Result for the
-			' close does not change the message shown. The close result in f_Result is not
-			' checked.
-			f_Result = AL2A.MC07_BPortClose(hInPort2, st_Result)
+			' close does not change the message shown. The close result is not checked.
+			AL2A.MC07_BPortClose(hInPort2, st_Result)
 			Button_Env.Enabled = True
 			Exit Sub
 			
@@ -409,8 +407,8 @@ Partial Friend Class Smp
 			": MC07_Result(2)=" & Str(st_Result.MC07_Result(2))
 			' Both ports are open at this point, so both are closed. The label already holds the
 			' read error, which the close calls leave as it is.
-			f_Result = AL2A.MC07_BPortClose(hInPort2, st_Result)
-			f_Result = AL2A.MC07_BPortClose(hOutPort2, st_Result)
+			AL2A.MC07_BPortClose(hInPort2, st_Result)
+			AL2A.MC07_BPortClose(hOutPort2, st_Result)
 			Button_Env.Enabled = True
 			Exit Sub
 			
