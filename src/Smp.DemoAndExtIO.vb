@@ -14,8 +14,8 @@ Partial Friend Class Smp
     ''' path re-enables them.
     ''' </summary>
     Private Sub Command_Demo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button_Demo.Click
-        Dim Velocity As Short
-        Dim Pulses As Integer
+        Dim LoadAddress As Short
+        Dim Data As Integer
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
         result.Initialize()
@@ -23,7 +23,7 @@ Partial Friend Class Smp
         Label_Message.Text = ""
         ButtonDisable()
 
-        Dim pStatus As Byte
+        Dim StopCode As Byte
         Dim Loop_Index As Short
 
         ' CheckStatus1 writes its own message on failure, so this path only restores the buttons.
@@ -39,12 +39,12 @@ Partial Friend Class Smp
         End If
 
         'Close Drive waiting
-        ReadyWait(hDev, pStatus, True)
+        ReadyWait(hDev, StopCode, True)
 
         ' Any stop code other than a normal stop aborts the demo and shows the code, so no later
         ' move starts after an abnormal stop.
-        If (pStatus <> statusnum.MC07_STP_NORMAL) Then
-            StopCodeDisplay(pStatus)
+        If (StopCode <> statusnum.MC07_STP_NORMAL) Then
+            StopCodeDisplay(StopCode)
             ButtonEnable()
             Exit Sub
 
@@ -52,12 +52,12 @@ Partial Friend Class Smp
 
         'Driver setting[F0]
         'CW Low Limit
-        Velocity = 128
-        ' Velocity is the first LWDrive argument and is shown in hex in the error text. For
+        LoadAddress = 128
+        ' LoadAddress is the first LWDrive argument and is shown in hex in the error text. For
         ' example, 128 shows as H'80.
-        Pulses = 0
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Pulses, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 0
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             ButtonEnable()
             Exit Sub
         End If
@@ -71,22 +71,22 @@ Partial Friend Class Smp
             End If
 
             'Scan Speed
-            Velocity = 20
+            LoadAddress = 20
             'CW Scan 8000pps
-            Pulses = 4000
+            Data = 4000
             ' This runs once per Loop_Index value, 0 to 3, four passes in all. The status check at
             ' the top of each pass ends the loop as soon as the device is not ready.
-            If (AL2A.MC07_LWDrive(hDev, Velocity, Pulses, result) = False) Then
-                Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+            If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+                Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
                 ButtonEnable()
                 Exit Sub
             End If
 
             'Homeposition waiting
-            ReadyWait(hDev, pStatus, False)
+            ReadyWait(hDev, StopCode, False)
 
-            If (pStatus <> statusnum.MC07_STP_NORMAL) Then
-                StopCodeDisplay(pStatus)
+            If (StopCode <> statusnum.MC07_STP_NORMAL) Then
+                StopCodeDisplay(StopCode)
                 ButtonEnable()
                 Exit Sub
             End If
@@ -100,20 +100,20 @@ Partial Friend Class Smp
         End If
 
         'New Velocity set
-        Velocity = 21
+        LoadAddress = 21
         'CW Index
-        Pulses = 30000
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Pulses, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 30000
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             ButtonEnable()
             Exit Sub
         End If
 
         'Homeposition waiting
-        ReadyWait(hDev, pStatus, False)
+        ReadyWait(hDev, StopCode, False)
 
-        If (pStatus <> statusnum.MC07_STP_NORMAL) Then
-            StopCodeDisplay(pStatus)
+        If (StopCode <> statusnum.MC07_STP_NORMAL) Then
+            StopCodeDisplay(StopCode)
             ButtonEnable()
             Exit Sub
 
@@ -126,20 +126,20 @@ Partial Friend Class Smp
         End If
 
         'CW Reset
-        Velocity = 21
-        Pulses = 0
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Pulses, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        LoadAddress = 21
+        Data = 0
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             ButtonEnable()
             Exit Sub
         End If
 
         'Home position waiting
-        ReadyWait(hDev, pStatus, False)
+        ReadyWait(hDev, StopCode, False)
 
         ' The final stop code is shown whatever its value, so a normal finish also produces a
         ' message.
-        StopCodeDisplay(pStatus)
+        StopCodeDisplay(StopCode)
 
         ButtonEnable()
 
@@ -150,8 +150,8 @@ Partial Friend Class Smp
     ''' disabled here.
     ''' </summary>
     Private Sub Command_DataSet_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button_DataSet.Click
-        Dim Velocity As Short
-        Dim Offset As Integer
+        Dim LoadAddress As Short
+        Dim Data As Integer
         Dim result As AL2A.MC07_S_RESULT
         result = New AL2A.MC07_S_RESULT
         result.Initialize()
@@ -165,12 +165,12 @@ Partial Friend Class Smp
 
         'Driver setting[F0]
         'Operation Speed
-        Velocity = 5
+        LoadAddress = 5
         'Scan 5000pps
-        Offset = 5000
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Offset, result) = False) Then
-            ' Hex(Velocity) shows the selector in hex. For example, 12 shows as H'C.
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 5000
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            ' Hex(LoadAddress) shows the selector in hex. For example, 12 shows as H'C.
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Exit Sub
         End If
 
@@ -181,11 +181,11 @@ Partial Friend Class Smp
 
 
         'New Velocity set Start-stop Speed
-        Velocity = 12
+        LoadAddress = 12
         'Start-stop 1kpps
-        Offset = 1000
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Offset, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 1000
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Exit Sub
         End If
 
@@ -195,11 +195,11 @@ Partial Friend Class Smp
         End If
 
         'New Velocity set Go Home
-        Velocity = 6
+        LoadAddress = 6
         'Go Home 201600pps
-        Offset = 201608
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Offset, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 201608
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & System.Environment.NewLine & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Exit Sub
         End If
 
@@ -209,13 +209,13 @@ Partial Friend Class Smp
         End If
 
         'New Velocity set FL Low Limit
-        Velocity = 7
+        LoadAddress = 7
         'CW FL Low Limit temporarily pulse value
-        Offset = 65537000
-        ' Offset is a 32-bit Integer, so values above the Short range, such as 65537000, can be
+        Data = 65537000
+        ' Data is a 32-bit Integer, so values above the Short range, such as 65537000, can be
         ' passed.
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Offset, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & Chr(13) & Chr(10) & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & Chr(13) & Chr(10) & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Exit Sub
         End If
 
@@ -225,11 +225,11 @@ Partial Friend Class Smp
         End If
 
         'New Velocity set  FL High Limit
-        Velocity = 8
+        LoadAddress = 8
         'CW FL High Limit temporarily pulse value
-        Offset = 13107400
-        If (AL2A.MC07_LWDrive(hDev, Velocity, Offset, result) = False) Then
-            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(Velocity) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & Chr(13) & Chr(10) & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
+        Data = 13107400
+        If (AL2A.MC07_LWDrive(hDev, LoadAddress, Data, result) = False) Then
+            Label_Message.Text = "It failed in MC07_LWDrive(H'" & Hex(LoadAddress) & ") : MC07_Result(1)=" & Str(result.MC07_Result(1)) & Chr(13) & Chr(10) & ": MC07_Result(2)=" & Str(result.MC07_Result(2))
             Exit Sub
         End If
 
